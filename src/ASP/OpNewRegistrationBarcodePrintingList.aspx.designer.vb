@@ -7,6 +7,7 @@ Imports System.Web.UI.WebControls
 Namespace ASP
     Public Class mrd_opnewregistrationbarcodeprintinglist_aspx
         Inherits Global.MRD_OpNewRegistrationBarcodePrintingList
+        Implements System.Web.SessionState.IRequiresSessionState
 
         Private Shared __initialized As Boolean
         Private Shared __stringResource As Object
@@ -498,7 +499,7 @@ Namespace ASP
             UpdatePanel1 = panel
             panel.ContentTemplate = New CompiledTemplateBuilder(New BuildTemplateMethod(AddressOf __BuildControl__control8))
             panel.ID = "UpdatePanel1"
-            CType(panel, IAttributeAccessor).SetAttribute("style", "width: 100%;height: 93%;box-sizing: border-box;")
+            TryCast(CObj(panel), IAttributeAccessor)?.SetAttribute("style", "width: 100%;height: 93%;box-sizing: border-box;")
             __BuildControl__control16(panel.Triggers)
             Return panel
         End Function
