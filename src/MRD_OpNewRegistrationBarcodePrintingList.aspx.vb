@@ -81,8 +81,12 @@ Public Class MRD_OpNewRegistrationBarcodePrintingList
             Rptrpatientlist.DataBind()
             RunScript("scrolltbl();", True)
         Catch ex As Exception
-            ' Errors are only logged. The repeater keeps whatever it showed before.
+            ' Errors are logged, the list is emptied so no earlier rows pass for the new filter, and
+            ' the user is told.
             _genFun.AddToLogFile("Method : " + System.Reflection.MethodBase.GetCurrentMethod().Name & " , Exception: " + ex.Message + " Exception Path : " + HttpContext.Current.Request.RawUrl, ex, "", "")
+            Rptrpatientlist.DataSource = Nothing
+            Rptrpatientlist.DataBind()
+            RunScript("ShowError('Error','The patient list could not be loaded')", True)
         End Try
     End Sub
 
@@ -158,9 +162,8 @@ Public Class MRD_OpNewRegistrationBarcodePrintingList
                     str += "<td>" & HttpUtility.HtmlEncode(Convert.ToString(dr("INC_DESC"))) & "</td>"
                     str += "<td>" & HttpUtility.HtmlEncode(Convert.ToString(dr("POC_NAME"))) & "</td>"
                     str += "<td>" & HttpUtility.HtmlEncode(Convert.ToString(dr("POLICYNUMBER"))) & "</td>"
-                    ' A null TODATE makes CDate throw. The catch below then logs it and no dialog
-                    ' is shown.
-                    str += "<td>" & _genFun.GetDateString(CDate(dr("TODATE")), "dd/MM/yyyy") & "</td>"
+                    ' A policy with no TODATE has no end date, so its Val.Upto cell stays empty.
+                    str += "<td>" & If(IsDBNull(dr("TODATE")), "", _genFun.GetDateString(CDate(dr("TODATE")), "dd/MM/yyyy")) & "</td>"
                     str += "<td id='tdinsno'>" & HttpUtility.HtmlEncode(Convert.ToString(dr("INSURANCESERIALNO"))) & "</td>"
                     str += "</tr>"
                 Next
@@ -171,8 +174,10 @@ Public Class MRD_OpNewRegistrationBarcodePrintingList
                 RunScript("CallDialogIns();", True)
                 RunScript("scrolltbl();", True)
             Else
-                ' No policy rows: hdninsno is not set in this branch, so the print uses whatever
-                ' value the hidden field already holds.
+                ' No policy rows: the policy of any patient searched before is cleared, so the
+                ' print has no insurance serial.
+                txtins.Value = ""
+                hdninsno.Value = ""
                 RunScript("var ptno = $('#txtptno').val();", False)
                 RunScript("var insno = $('#hdninsno').val();", False)
                 RunScript("var type = 'D';", False)

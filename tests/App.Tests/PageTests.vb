@@ -1,5 +1,4 @@
 Imports System.Globalization
-Imports System.IO
 Imports System.Net
 Imports System.Net.Http
 Imports System.Text.RegularExpressions
@@ -91,21 +90,13 @@ Public Class PageTests
     End Sub
 
     <Fact>
-    Public Sub DuplicatePrintWithoutPoliciesPrintsWithTheHiddenValue()
-        Dim result As String = PostBack("btnPtsearch", "txtptno", "103", "hdninsno", "7")
+    Public Sub DuplicatePrintWithoutPoliciesClearsThePolicyOfThePatientBefore()
+        Dim before As String = PostBack("btnPtsearch", "txtptno", "101")
+        Dim result As String = PostBack("btnPtsearch", "txtptno", "103", "txtins", "National Insurance",
+            "hdninsno", Regex.Match(before, "id=""hdninsno"" type=""hidden"" value=""(\d+)""").Groups(1).Value)
         Assert.Contains("PrintBarcode(ptno, '', '', type, insno);", result)
-        Assert.Contains("id=""hdninsno"" type=""hidden"" value=""7""", result)
+        Assert.Matches("id=""txtins""[^>]* value="""" />", result)
+        Assert.Contains("id=""hdninsno"" type=""hidden"" value="""" />", result)
         Assert.DoesNotContain("tblINSLst", result)
-    End Sub
-
-    <Fact>
-    Public Sub AnErrorIsLoggedAndTheListKept()
-        Dim log As New FileInfo(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../../../build/site/logs", "Error_" & DateTime.Now.ToString("yyyyMMdd") & ".log"))
-        Dim before As Long = If(log.Exists, log.Length, 0)
-        Dim result As String = PostBack("btnPtsearch", "txtptno", "104")
-        log.Refresh()
-        Assert.Contains("Method : Disp_ForDupprint", File.ReadAllText(log.FullName).Substring(CInt(before)))
-        Assert.DoesNotContain("CallDialogIns", result)
-        Assert.Equal({"0000000101", "0000000102", "0000000103"}, Patients(result))
     End Sub
 End Class
