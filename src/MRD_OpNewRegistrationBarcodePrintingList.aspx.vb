@@ -155,7 +155,7 @@ Public Class MRD_OpNewRegistrationBarcodePrintingList
                 str += "<tr><th style='width: 5%;'>Sl#</th><th style='width: 5%;'>TPA</th><th style='width: 25%;'>Insurance Company</th><th style='width: 25%;'>Policy Name</th>"
                 str += "<th style='width: 25%;'>Policy#</th><th style='width: 15%;'>Val.Upto</th></tr>"
                 ' Sl# counts from 1 in row order.
-                For Each dr As Object In dt.Rows
+                For Each dr As DataRow In dt.Rows
                     slno += 1
                     str += "<tr><td>" & slno & "</td>"
                     str += "<td>" & HttpUtility.HtmlEncode(Convert.ToString(dr("TPANAME"))) & "</td>"
