@@ -253,11 +253,11 @@ Namespace ASP
             literal.SetStaticString(0, vbCrLf & "                                    <tr class=""RwData"">" & vbCrLf & "                                        <td class=""tblRwIndx"" style=""width: 2%"">" & vbCrLf & "                                            ")
             literal.SetStaticString(1, vbCrLf & "                                        </td>" & vbCrLf & "                                        <td style=""width: 6%; text-align: left;white-space:normal;word-break: break-word;"">" & vbCrLf & "                                            <div>" & vbCrLf & "                                                ")
             literal.SetStaticString(2, vbCrLf & "                                            </div>" & vbCrLf & "                                            ")
-            AddHandler literal.DataBinding, AddressOf __DataBind__control11
+            AddHandler literal.DataBinding, AddressOf __DataBinding__control11
             Return literal
         End Function
 
-        Public Sub __DataBind__control11(sender As Object, e As EventArgs)
+        Public Sub __DataBinding__control11(sender As Object, e As EventArgs)
             Dim literal As DataBoundLiteralControl = CType(sender, DataBoundLiteralControl)
             Dim item As RepeaterItem = CType(literal.BindingContainer, RepeaterItem)
             literal.SetDataBoundString(0, Convert.ToString(item.ItemIndex + 1, CultureInfo.CurrentCulture))
@@ -315,11 +315,11 @@ Namespace ASP
             literal.SetStaticString(12, "'" & vbCrLf & "                                                   class=""NewButton ClsBarcode"" style=""cursor: pointer;margin-top:0px;padding:2px;""   />" & vbCrLf & "                                            </div>" & vbCrLf & "                                        </td>" & vbCrLf & "                                        <td style=""display: none;"">" & vbCrLf & "                                            ")
             literal.SetStaticString(13, vbCrLf & "                                        </td>" & vbCrLf & "                                        <td style=""display: none;"">" & vbCrLf & "                                            ")
             literal.SetStaticString(14, vbCrLf & "                                        </td>" & vbCrLf & "                                        <td style=""width: 9%; text-align: center"">" & vbCrLf & "                                            <img id=""ImgCardPrint"" src=""../Img/CardPrint.png"" title=""Click to Print Registration Card""" & vbCrLf & "                                                class=""NewButton ClsCardPrint"" style=""cursor: pointer;margin-top:0px;padding:2px;"" />" & vbCrLf & "                                        </td>" & vbCrLf & "                                         <td style=""width: 9%; text-align: center"">" & vbCrLf & "                                            <img id=""Img2"" src=""../Img/Letters.png"" title=""Click to Print Patient Record""" & vbCrLf & "                                                class=""NewButton ClsPatientRecord"" style=""cursor: pointer;margin-top:0px;padding:2px;"" />" & vbCrLf & "                                        </td>" & vbCrLf & "                                    </tr>" & vbCrLf & "                                ")
-            AddHandler literal.DataBinding, AddressOf __DataBind__control14
+            AddHandler literal.DataBinding, AddressOf __DataBinding__control14
             Return literal
         End Function
 
-        Public Sub __DataBind__control14(sender As Object, e As EventArgs)
+        Public Sub __DataBinding__control14(sender As Object, e As EventArgs)
             Dim literal As DataBoundLiteralControl = CType(sender, DataBoundLiteralControl)
             Dim item As RepeaterItem = CType(literal.BindingContainer, RepeaterItem)
             literal.SetDataBoundString(0, HttpUtility.HtmlEncode(Convert.ToString(item.DataItem("ptName"), CultureInfo.CurrentCulture)))
